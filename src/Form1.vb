@@ -7,21 +7,20 @@ Public Class Form1
         ' added when the join password is also filled. Server, port and path are needed in every
         ' branch.
         If (ServerTextBox.Text <> "") And (PortTextBox.Text <> "") And (JoinPassTextBox.Text <> "") And (RconPassTextBox.Text <> "") And (PathTextBox.Text <> "") Then
-            Dim strStart As ProcessStartInfo = New ProcessStartInfo("""" & PathTextBox.Text & """")
+            Dim strStart As ProcessStartInfo = New ProcessStartInfo(PathTextBox.Text)
             strStart.WindowStyle = ProcessWindowStyle.Normal
-            ' Uses the unquoted text, so the working directory is the folder holding the
-            ' executable.
+            ' The working directory is the folder holding the executable.
             strStart.WorkingDirectory = System.IO.Path.GetDirectoryName(PathTextBox.Text)
             strStart.Arguments = "+connect " & ServerTextBox.Text & " +port " & PortTextBox.Text & " ;password " & JoinPassTextBox.Text & " +rcon login " & RconPassTextBox.Text
             Dim proc As Process = Process.Start(strStart)
         ElseIf (ServerTextBox.Text <> "") And (PortTextBox.Text <> "") And (JoinPassTextBox.Text <> "") And (PathTextBox.Text <> "") Then
-            Dim strStart As ProcessStartInfo = New ProcessStartInfo("""" & PathTextBox.Text & """")
+            Dim strStart As ProcessStartInfo = New ProcessStartInfo(PathTextBox.Text)
             strStart.WindowStyle = ProcessWindowStyle.Normal
             strStart.WorkingDirectory = System.IO.Path.GetDirectoryName(PathTextBox.Text)
             strStart.Arguments = "+connect " & ServerTextBox.Text & " +port " & PortTextBox.Text & " ;password " & JoinPassTextBox.Text
             Dim proc As Process = Process.Start(strStart)
         ElseIf (ServerTextBox.Text <> "") And (PortTextBox.Text <> "") And (PathTextBox.Text <> "") Then
-            Dim strStart As ProcessStartInfo = New ProcessStartInfo("""" & PathTextBox.Text & """")
+            Dim strStart As ProcessStartInfo = New ProcessStartInfo(PathTextBox.Text)
             strStart.WindowStyle = ProcessWindowStyle.Normal
             strStart.WorkingDirectory = System.IO.Path.GetDirectoryName(PathTextBox.Text)
             strStart.Arguments = "+connect " & ServerTextBox.Text & " +port " & PortTextBox.Text
@@ -187,7 +186,9 @@ Public Class Form1
     End Sub
 
     Sub Menus()
-
+        ms.Items.AddRange(New ToolStripItem() {ToolStripMenuItem, HelpToolStripMenuItem})
+        ToolStripMenuItem.DropDownItems.Add(CloseToolStripMenuItem)
+        HelpToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {AboutToolStripMenuItem, HelpToolStripMenuItem1, AboutToolStripMenuItem1})
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
