@@ -155,8 +155,7 @@ Public Class LauncherTests
 
     <Fact>
     Sub FindPutsTheChosenGameIntoThePathBox()
-        Dim game = Path.Combine(dir, "iw3mp.exe")
-        File.WriteAllText(game, "")
+        Dim game = CopyGame()
         Dim f = Start()
         Answer(Choose(game))
         f.FindButton.PerformClick()
