@@ -27,10 +27,10 @@ Public Class Form1
             Dim proc As Process = Process.Start(strStart)
         Else
             MsgBox("Not Enough Info Specified...Try Again")
+            Exit Sub
         End If
 
-        ' Runs after every branch, including the message branch, so Auto-Close closes the form
-        ' even when nothing was launched.
+        ' Runs after a launch only. The message branch leaves the form open for the missing fields.
         If CloseCheckBox.Checked = True Then
             Me.Close()
         End If
@@ -130,10 +130,10 @@ Public Class Form1
 
     Private Sub FindButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindButton.Click
         'Allows User to Find COD4 and Specify Path
-        FileOpenCOD4.ShowDialog()
-        ' FileName is copied whatever the dialog result. After a cancel it keeps its earlier
-        ' value, which is empty before any pick.
-        PathTextBox.Text = FileOpenCOD4.FileName
+        ' A cancel leaves the path as it was.
+        If FileOpenCOD4.ShowDialog() = DialogResult.OK Then
+            PathTextBox.Text = FileOpenCOD4.FileName
+        End If
     End Sub
 
     Private Sub WriteconfigValues()
@@ -174,9 +174,8 @@ Public Class Form1
         FileOpenConfig.InitialDirectory = strAppData
         FileOpenConfig.ShowDialog()
         Dim FileNameWithoutExtension = System.IO.Path.GetFileNameWithoutExtension(FileOpenConfig.FileName)
-        ' Runs before the empty check, so a cancel with no earlier pick clears the name box.
-        NameTextBox.Text = FileNameWithoutExtension
         If FileOpenConfig.FileName <> "" Then
+            NameTextBox.Text = FileNameWithoutExtension
             ConfigOpt.a.Initialize(FileOpenConfig.FileName)
             ' ReadConfigValues then replaces the name box with the file's txtName.
             ReadConfigValues()

@@ -128,16 +128,17 @@ Public Class LauncherTests
     End Sub
 
     <Fact>
-    Sub GoWithoutThePathSaysSoAndAutoCloseStillCloses()
+    Sub GoWithoutThePathSaysSoAndAutoCloseClosesOnlyAfterALaunch()
         Dim shown As New List(Of String)
-        Dim closed = False
         Dim f = Fill(Start(), "S", "P", "J", "R", "")
-        AddHandler f.FormClosed, Sub() closed = True
         f.CloseCheckBox.Checked = True
         Answer(Note(shown))
         f.GOButton.PerformClick()
         Assert.Equal({"Not Enough Info Specified...Try Again"}, shown)
-        Assert.True(closed)
+        Assert.False(f.IsDisposed)
+        f.PathTextBox.Text = CopyGame()
+        f.GOButton.PerformClick()
+        Assert.True(f.IsDisposed)
     End Sub
 
     <Fact>
