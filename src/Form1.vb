@@ -47,7 +47,7 @@ Public Class Form1
             Dim ConfigPath = strAppData & "\COD4Launcher.xml"
             ' ReadConfigValues replaces the name box with the stored txtName, so the default name
             ' is set again after it.
-            ConfigOpt.a.Initialize(ConfigPath)
+            ConfigOpt.Current.Initialize(ConfigPath)
             ReadConfigValues()
             NameTextBox.Text = "COD4Launcher"
 
@@ -55,7 +55,7 @@ Public Class Form1
             'CTRL + F1: Sets Default Password for Server Entry
             Dim ConfigPath = strAppData & "\COD4Launcher.xml"
             ' Modifiers must equal Control alone. Ctrl+Shift+F1 does not match.
-            ConfigOpt.a.Initialize(ConfigPath)
+            ConfigOpt.Current.Initialize(ConfigPath)
             ReadConfigValues()
             NameTextBox.Text = "COD4Launcher"
             JoinPassTextBox.Text = "YOUR_JOIN_PASSWORD"
@@ -63,7 +63,7 @@ Public Class Form1
         ElseIf e.KeyCode = Keys.F12 And e.Modifiers = Keys.Alt Then
             'ALT + F12: Sets Default Match Server Settings
             Dim ConfigPath = strAppData & "\COD4Launcher.xml"
-            ConfigOpt.a.Initialize(ConfigPath)
+            ConfigOpt.Current.Initialize(ConfigPath)
             ReadConfigValues()
             NameTextBox.Text = "COD4Launcher"
             JoinPassTextBox.Text = "YOUR_JOIN_PASSWORD"
@@ -87,7 +87,7 @@ Public Class Form1
         ' Set both before and after reading, because ReadConfigValues overwrites the name with
         ' txtName.
         NameTextBox.Text = "COD4Launcher"               'Set Default Config File Name
-        ConfigOpt.a.Initialize(ConfigPath)              'Initialize config_options.vb
+        ConfigOpt.Current.Initialize(ConfigPath)              'Initialize config_options.vb
         ReadConfigValues()                              'Run Sub Read Data From Config File
         NameTextBox.Text = "COD4Launcher"
 
@@ -96,19 +96,19 @@ Public Class Form1
             ' WriteconfigValues leaves out txtName. Only Save writes a name into a file.
             PathTextBox.Text = "C:\Program Files\Activision\Call of Duty 4 - Modern Warfare\iw3mp.exe"
             WriteconfigValues()         'Write Values Form Text Boxes to Config File
-            ConfigOpt.a.Store()                            'Store Values of Text Boxes
+            ConfigOpt.Current.Store()                            'Store Values of Text Boxes
         End If
         If PortTextBox.Text = "" Then
             PortTextBox.Text = "28960"
             WriteconfigValues()         'Write Values Form Text Boxes to Config File
-            ConfigOpt.a.Store()                            'Store Values of Text Boxes
+            ConfigOpt.Current.Store()                            'Store Values of Text Boxes
         End If
         If JoinPassTextBox.Text = "" Then
         End If
         If ServerTextBox.Text = "" Then
             ServerTextBox.Text = "cod4.ralsario.example"
             WriteconfigValues()         'Write Values Form Text Boxes to Config File
-            ConfigOpt.a.Store()                            'Store Values of Text Boxes
+            ConfigOpt.Current.Store()                            'Store Values of Text Boxes
         End If
     End Sub
 
@@ -120,11 +120,11 @@ Public Class Form1
         'Read/Write Current Values to the Current Config on Close
         If NameTextBox.Text <> "" Then
             WriteconfigValues()         'Write Values Form Text Boxes to Config File
-            ConfigOpt.a.Store()                            'Store Values of Text Boxes
+            ConfigOpt.Current.Store()                            'Store Values of Text Boxes
         Else
             NameTextBox.Text = "COD4Launcher"       'Set Default Config File Name
             WriteconfigValues()         'Write Values Form Text Boxes to Config File
-            ConfigOpt.a.Store()                            'Store Values of Text Boxes
+            ConfigOpt.Current.Store()                            'Store Values of Text Boxes
         End If
     End Sub
 
@@ -138,11 +138,11 @@ Public Class Form1
 
     Private Sub WriteconfigValues()
         'Writes Values From Form Text Boxes to the Config File
-        ConfigOpt.a.SetOption("txtServer", ServerTextBox.Text)
-        ConfigOpt.a.SetOption("txtPort", PortTextBox.Text)
-        ConfigOpt.a.SetOption("txtPassword", JoinPassTextBox.Text)
-        ConfigOpt.a.SetOption("txtRCON", RconPassTextBox.Text)
-        ConfigOpt.a.SetOption("txtPath", PathTextBox.Text)
+        ConfigOpt.Current.SetOption("txtServer", ServerTextBox.Text)
+        ConfigOpt.Current.SetOption("txtPort", PortTextBox.Text)
+        ConfigOpt.Current.SetOption("txtPassword", JoinPassTextBox.Text)
+        ConfigOpt.Current.SetOption("txtRCON", RconPassTextBox.Text)
+        ConfigOpt.Current.SetOption("txtPath", PathTextBox.Text)
     End Sub
 
     ''' <summary>
@@ -150,21 +150,21 @@ Public Class Form1
     ''' </summary>
     Private Sub WriteconfigValues2()
         'Writes Values From Form Text Boxes to the Config File
-        ConfigOpt.a.SetOption("txtServer", ServerTextBox.Text)
-        ConfigOpt.a.SetOption("txtPort", PortTextBox.Text)
-        ConfigOpt.a.SetOption("txtPassword", JoinPassTextBox.Text)
-        ConfigOpt.a.SetOption("txtRCON", RconPassTextBox.Text)
-        ConfigOpt.a.SetOption("txtPath", PathTextBox.Text)
-        ConfigOpt.a.SetOption("txtName", NameTextBox.Text)
+        ConfigOpt.Current.SetOption("txtServer", ServerTextBox.Text)
+        ConfigOpt.Current.SetOption("txtPort", PortTextBox.Text)
+        ConfigOpt.Current.SetOption("txtPassword", JoinPassTextBox.Text)
+        ConfigOpt.Current.SetOption("txtRCON", RconPassTextBox.Text)
+        ConfigOpt.Current.SetOption("txtPath", PathTextBox.Text)
+        ConfigOpt.Current.SetOption("txtName", NameTextBox.Text)
     End Sub
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         'Allows User to Save Profile as a New Name
         If NameTextBox.Text <> "COD4Launcher" And NameTextBox.Text <> "" Then
             Dim ConfigPath = strAppData & "\" & NameTextBox.Text & ".xml"
-            ConfigOpt.a.Initialize(ConfigPath)              'Initialize config_options.vb
+            ConfigOpt.Current.Initialize(ConfigPath)              'Initialize config_options.vb
             WriteconfigValues2()         'Write Values Form Text Boxes to Config File
-            ConfigOpt.a.Store()
+            ConfigOpt.Current.Store()
             GetDirectoryContents()
         End If
     End Sub
@@ -176,7 +176,7 @@ Public Class Form1
         Dim FileNameWithoutExtension = System.IO.Path.GetFileNameWithoutExtension(FileOpenConfig.FileName)
         If FileOpenConfig.FileName <> "" Then
             NameTextBox.Text = FileNameWithoutExtension
-            ConfigOpt.a.Initialize(FileOpenConfig.FileName)
+            ConfigOpt.Current.Initialize(FileOpenConfig.FileName)
             ' ReadConfigValues then replaces the name box with the file's txtName.
             ReadConfigValues()
         Else
@@ -241,7 +241,7 @@ Public Class Form1
             Exit Sub
         End If
         Dim ConfigPath = strAppData & "\" & ConnList.SelectedItem & ".xml"
-        ConfigOpt.a.Initialize(ConfigPath)                'Initialize config_options.vb
+        ConfigOpt.Current.Initialize(ConfigPath)                'Initialize config_options.vb
         ReadConfigValues()                                'Run Sub Read Data From Config File
         ' Set after reading so the box matches the file name even when the stored txtName differs.
         NameTextBox.Text = ConnList.SelectedItem.ToString 'Change Name of Config File
@@ -249,12 +249,12 @@ Public Class Form1
 
     Private Sub ReadConfigValues()
         'Reads Values From Config File to Form Textboxes
-        ServerTextBox.Text = ConfigOpt.a.GetOption("txtServer")
-        PortTextBox.Text = ConfigOpt.a.GetOption("txtPort")
-        JoinPassTextBox.Text = ConfigOpt.a.GetOption("txtPassword")
-        RconPassTextBox.Text = ConfigOpt.a.GetOption("txtRCON")
-        PathTextBox.Text = ConfigOpt.a.GetOption("txtPath")
-        NameTextBox.Text = ConfigOpt.a.GetOption("txtName")
+        ServerTextBox.Text = ConfigOpt.Current.GetOption("txtServer")
+        PortTextBox.Text = ConfigOpt.Current.GetOption("txtPort")
+        JoinPassTextBox.Text = ConfigOpt.Current.GetOption("txtPassword")
+        RconPassTextBox.Text = ConfigOpt.Current.GetOption("txtRCON")
+        PathTextBox.Text = ConfigOpt.Current.GetOption("txtPath")
+        NameTextBox.Text = ConfigOpt.Current.GetOption("txtName")
     End Sub
 
     Private Sub ListCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListCheckBox.Click

@@ -2,7 +2,7 @@
 ''' The settings store: one XML file whose root holds an element per option.
 ''' </summary>
 Public Class ConfigOpt
-    Public Shared a As New ConfigOpt
+    Public Shared Current As New ConfigOpt
     Private strPath As String
     Private doc As XmlDocument
 

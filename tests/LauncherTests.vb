@@ -221,11 +221,11 @@ Public Class LauncherTests
         Dim first = Path.Combine(dir, "first.xml")
         File.WriteAllText(first, "<config><txtServer>s</txtServer><txtRCON>r</txtRCON></config>")
         File.WriteAllText(Path.Combine(dir, "second.xml"), "<config><txtServer>t</txtServer></config>")
-        ConfigOpt.a.Initialize(first)
-        Assert.Equal("r", ConfigOpt.a.GetOption("txtRCON"))
-        ConfigOpt.a.Initialize(Path.Combine(dir, "second.xml"))
-        Assert.Equal({"t", ""}, {ConfigOpt.a.GetOption("txtServer"), ConfigOpt.a.GetOption("txtRCON")})
-        ConfigOpt.a.Initialize(Path.Combine(dir, "none.xml"))
-        Assert.Equal("", ConfigOpt.a.GetOption("txtServer"))
+        ConfigOpt.Current.Initialize(first)
+        Assert.Equal("r", ConfigOpt.Current.GetOption("txtRCON"))
+        ConfigOpt.Current.Initialize(Path.Combine(dir, "second.xml"))
+        Assert.Equal({"t", ""}, {ConfigOpt.Current.GetOption("txtServer"), ConfigOpt.Current.GetOption("txtRCON")})
+        ConfigOpt.Current.Initialize(Path.Combine(dir, "none.xml"))
+        Assert.Equal("", ConfigOpt.Current.GetOption("txtServer"))
     End Sub
 End Class
