@@ -12,19 +12,19 @@ Public Class Form1
             ' The working directory is the folder holding the executable.
             strStart.WorkingDirectory = System.IO.Path.GetDirectoryName(PathTextBox.Text)
             strStart.Arguments = "+connect " & ServerTextBox.Text & " +port " & PortTextBox.Text & " ;password " & JoinPassTextBox.Text & " +rcon login " & RconPassTextBox.Text
-            Dim proc As Process = Process.Start(strStart)
+            Process.Start(strStart)
         ElseIf (ServerTextBox.Text <> "") And (PortTextBox.Text <> "") And (JoinPassTextBox.Text <> "") And (PathTextBox.Text <> "") Then
             Dim strStart As ProcessStartInfo = New ProcessStartInfo(PathTextBox.Text)
             strStart.WindowStyle = ProcessWindowStyle.Normal
             strStart.WorkingDirectory = System.IO.Path.GetDirectoryName(PathTextBox.Text)
             strStart.Arguments = "+connect " & ServerTextBox.Text & " +port " & PortTextBox.Text & " ;password " & JoinPassTextBox.Text
-            Dim proc As Process = Process.Start(strStart)
+            Process.Start(strStart)
         ElseIf (ServerTextBox.Text <> "") And (PortTextBox.Text <> "") And (PathTextBox.Text <> "") Then
             Dim strStart As ProcessStartInfo = New ProcessStartInfo(PathTextBox.Text)
             strStart.WindowStyle = ProcessWindowStyle.Normal
             strStart.WorkingDirectory = System.IO.Path.GetDirectoryName(PathTextBox.Text)
             strStart.Arguments = "+connect " & ServerTextBox.Text & " +port " & PortTextBox.Text
-            Dim proc As Process = Process.Start(strStart)
+            Process.Start(strStart)
         Else
             MsgBox("Not Enough Info Specified...Try Again")
             Exit Sub
@@ -191,18 +191,15 @@ Public Class Form1
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
-        Dim socketURL As [String] = "http://www.ralsario.example"
-        Process.Start(socketURL)
+        Process.Start("http://www.ralsario.example")
     End Sub
 
     Private Sub LinkLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabel1.Click
-        Dim socketURL As [String] = "http://www.lansanex.example/ta-special.html"
-        Process.Start(socketURL)
+        Process.Start("http://www.lansanex.example/ta-special.html")
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
-        Dim socketURL As [String] = "http://www.lansanex.example/ta-special.html"
-        Process.Start(socketURL)
+        Process.Start("http://www.lansanex.example/ta-special.html")
     End Sub
 
     Private Sub CloseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem.Click
@@ -214,8 +211,7 @@ Public Class Form1
     End Sub
 
     Private Sub HelpToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem1.Click
-        Dim socketURL As [String] = "http://www.ralsario.example"
-        Process.Start(socketURL)
+        Process.Start("http://www.ralsario.example")
     End Sub
 
     Private Sub GetDirectoryContents()
