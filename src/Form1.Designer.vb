@@ -43,10 +43,10 @@ Partial Class Form1
         Me.Label6 = New System.Windows.Forms.Label()
         Me.FileOpenConfig = New System.Windows.Forms.OpenFileDialog()
         Me.ms = New System.Windows.Forms.MenuStrip()
-        Me.ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CloseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OrderServerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.NotifyIcon1 = New System.Windows.Forms.NotifyIcon(Me.components)
@@ -258,11 +258,11 @@ Partial Class Form1
         Me.ms.TabIndex = 17
         Me.ms.Text = "MenuStrip1"
         '
-        'ToolStripMenuItem
+        'FileToolStripMenuItem
         '
-        Me.ToolStripMenuItem.Name = "ToolStripMenuItem"
-        Me.ToolStripMenuItem.Size = New System.Drawing.Size(35, 20)
-        Me.ToolStripMenuItem.Text = "File"
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Size = New System.Drawing.Size(35, 20)
+        Me.FileToolStripMenuItem.Text = "File"
         '
         'CloseToolStripMenuItem
         '
@@ -276,11 +276,11 @@ Partial Class Form1
         Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(40, 20)
         Me.HelpToolStripMenuItem.Text = "Help"
         '
-        'AboutToolStripMenuItem
+        'OrderServerToolStripMenuItem
         '
-        Me.AboutToolStripMenuItem.Name = "AboutToolStripMenuItem"
-        Me.AboutToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
-        Me.AboutToolStripMenuItem.Text = "Order Server"
+        Me.OrderServerToolStripMenuItem.Name = "OrderServerToolStripMenuItem"
+        Me.OrderServerToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
+        Me.OrderServerToolStripMenuItem.Text = "Order Server"
         '
         'HelpToolStripMenuItem1
         '
@@ -414,10 +414,10 @@ Partial Class Form1
     Friend WithEvents FileOpenConfig As System.Windows.Forms.OpenFileDialog
     Friend WithEvents FindConfigButton As System.Windows.Forms.Button
     Friend WithEvents ms As System.Windows.Forms.MenuStrip
-    Friend WithEvents ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CloseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrderServerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel

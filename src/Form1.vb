@@ -185,9 +185,9 @@ Public Class Form1
     End Sub
 
     Sub Menus()
-        ms.Items.AddRange(New ToolStripItem() {ToolStripMenuItem, HelpToolStripMenuItem})
-        ToolStripMenuItem.DropDownItems.Add(CloseToolStripMenuItem)
-        HelpToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {AboutToolStripMenuItem, HelpToolStripMenuItem1, AboutToolStripMenuItem1})
+        ms.Items.AddRange(New ToolStripItem() {FileToolStripMenuItem, HelpToolStripMenuItem})
+        FileToolStripMenuItem.DropDownItems.Add(CloseToolStripMenuItem)
+        HelpToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {OrderServerToolStripMenuItem, HelpToolStripMenuItem1, AboutToolStripMenuItem1})
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
@@ -198,7 +198,7 @@ Public Class Form1
         Process.Start("http://www.lansanex.example/ta-special.html")
     End Sub
 
-    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+    Private Sub OrderServerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OrderServerToolStripMenuItem.Click
         Process.Start("http://www.lansanex.example/ta-special.html")
     End Sub
 
