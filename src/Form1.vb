@@ -87,7 +87,7 @@ Public Class Form1
         ' Set both before and after reading, because ReadConfigValues overwrites the name with
         ' txtName.
         NameTextBox.Text = "COD4Launcher"               'Set Default Config File Name
-        ConfigOpt.Current.Initialize(ConfigPath)              'Initialize config_options.vb
+        ConfigOpt.Current.Initialize(ConfigPath)        'Initialize config_options.vb
         ReadConfigValues()                              'Run Sub Read Data From Config File
         NameTextBox.Text = "COD4Launcher"
 
@@ -96,19 +96,19 @@ Public Class Form1
             ' WriteconfigValues leaves out txtName. Only Save writes a name into a file.
             PathTextBox.Text = "C:\Program Files\Activision\Call of Duty 4 - Modern Warfare\iw3mp.exe"
             WriteconfigValues()         'Write Values Form Text Boxes to Config File
-            ConfigOpt.Current.Store()                            'Store Values of Text Boxes
+            ConfigOpt.Current.Store()                      'Store Values of Text Boxes
         End If
         If PortTextBox.Text = "" Then
             PortTextBox.Text = "28960"
             WriteconfigValues()         'Write Values Form Text Boxes to Config File
-            ConfigOpt.Current.Store()                            'Store Values of Text Boxes
+            ConfigOpt.Current.Store()                      'Store Values of Text Boxes
         End If
         If JoinPassTextBox.Text = "" Then
         End If
         If ServerTextBox.Text = "" Then
             ServerTextBox.Text = "cod4.ralsario.example"
             WriteconfigValues()         'Write Values Form Text Boxes to Config File
-            ConfigOpt.Current.Store()                            'Store Values of Text Boxes
+            ConfigOpt.Current.Store()                      'Store Values of Text Boxes
         End If
     End Sub
 
@@ -120,11 +120,11 @@ Public Class Form1
         'Read/Write Current Values to the Current Config on Close
         If NameTextBox.Text <> "" Then
             WriteconfigValues()         'Write Values Form Text Boxes to Config File
-            ConfigOpt.Current.Store()                            'Store Values of Text Boxes
+            ConfigOpt.Current.Store()                      'Store Values of Text Boxes
         Else
             NameTextBox.Text = "COD4Launcher"       'Set Default Config File Name
             WriteconfigValues()         'Write Values Form Text Boxes to Config File
-            ConfigOpt.Current.Store()                            'Store Values of Text Boxes
+            ConfigOpt.Current.Store()                      'Store Values of Text Boxes
         End If
     End Sub
 
@@ -162,7 +162,7 @@ Public Class Form1
         'Allows User to Save Profile as a New Name
         If NameTextBox.Text <> "COD4Launcher" And NameTextBox.Text <> "" Then
             Dim ConfigPath = strAppData & "\" & NameTextBox.Text & ".xml"
-            ConfigOpt.Current.Initialize(ConfigPath)              'Initialize config_options.vb
+            ConfigOpt.Current.Initialize(ConfigPath)        'Initialize config_options.vb
             WriteconfigValues2()         'Write Values Form Text Boxes to Config File
             ConfigOpt.Current.Store()
             GetDirectoryContents()
@@ -237,7 +237,7 @@ Public Class Form1
             Exit Sub
         End If
         Dim ConfigPath = strAppData & "\" & ConnList.SelectedItem & ".xml"
-        ConfigOpt.Current.Initialize(ConfigPath)                'Initialize config_options.vb
+        ConfigOpt.Current.Initialize(ConfigPath)          'Initialize config_options.vb
         ReadConfigValues()                                'Run Sub Read Data From Config File
         ' Set after reading so the box matches the file name even when the stored txtName differs.
         NameTextBox.Text = ConnList.SelectedItem.ToString 'Change Name of Config File
